@@ -1,0 +1,198 @@
+using System;
+using System.Windows;
+using System.Windows.Controls;
+namespace WiiPresenter
+{
+    /// <summary>
+    /// Interaction logic for MainWindow.xaml
+    /// </summary>
+    public partial class MainWindow : Window
+    {
+        private delegate void AnonDelegate();
+
+        private WiimoteLib.Wiimote mWiimote;
+        private SysTray mSysTray = new SysTray();
+        private System.Windows.Threading.DispatcherTimer mTimer = new System.Windows.Threading.DispatcherTimer();
+
+        private enum State
+        {
+            PPT,
+            Zoom,
+        }
+        private State CurrentState;
+        private static MainWindow mCurrentWindow;
+        public static MainWindow CurrentWindow
+        {
+            get { return mCurrentWindow; }
+        }
+
+        public MainWindow()
+        {
+            InitializeComponent();
+            mCurrentWindow = this;
+
+            mTimer.Tick += new EventHandler(mTimer_Tick);
+            // Buttons are polled every 25 ms rather than handled when they change.
+            mTimer.Interval = new TimeSpan(0, 0, 0, 0, 25);
+            this.StateChanged += new EventHandler(Window1_StateChanged);
+            this.Closed += new EventHandler(MainWindow_Closed);
+            butnConnect.Click += new System.Windows.RoutedEventHandler(butnConnect_Click);
+        }
+
+        private void mTimer_Tick(object sender, EventArgs e)
+        {
+            if (mWiimote != null)
+            {
+                WiimoteLib.WiimoteState WiiState = mWiimote.WiimoteState;
+                // Leave zoom mode once the zoom window has closed (by Esc or A), before the switch
+                // uses ZoomWindow.CurrentWindow.
+                if (CurrentState == State.Zoom)
+                {
+                    if (ZoomWindow.CurrentWindow == null)
+                    {
+                        SetState(State.PPT);
+                    }
+                }
+                switch (CurrentState)
+                {
+                    case State.PPT:
+                        {
+                            HandlePPT(WiiState);
+                            break;
+                        }
+                    case State.Zoom:
+                        {
+                            ZoomWindow.CurrentWindow.WiimoteStatus(WiiState);
+                            break;
+                        }
+                }
+            }
+        }
+
+        private void MainWindow_Closed(object sender, EventArgs e)
+        {
+            Disconnect();
+            mSysTray.Dispose();
+        }
+
+        private void PushKeys(string aKeys)
+        {
+            System.Windows.Forms.SendKeys.SendWait(aKeys);
+        }
+        private void Window1_StateChanged(object sender, EventArgs e)
+        {
+            // Minimizing hides the window. The tray icon's double-click brings it back through
+            // Restore.
+            if (WindowState == WindowState.Minimized)
+            {
+                Hide();
+            }
+        }
+
+        public void Restore()
+        {
+            Show();
+            WindowState = WindowState.Normal;
+        }
+
+        private void Connect()
+        {
+            mWiimote = new WiimoteLib.Wiimote();
+            // The write method is read only here, so the check box stays disabled while connected.
+            mWiimote.AltWriteMethod = chckUseAlternateWriteMethod.IsChecked.Value;
+            mWiimote.Connect();
+            butnConnect.Content = mSysTray.mitmConnect.Text = "Disconnect";
+            chckUseAlternateWriteMethod.IsEnabled = false;
+            SetState(State.PPT);
+            mTimer.Start();
+        }
+
+        private void Disconnect()
+        {
+            // Does nothing when not connected, so closing the window can call it either way.
+            if (mWiimote != null)
+            {
+                // The timer stops first, so no tick reads a disposed controller.
+                mTimer.Stop();
+                mWiimote.Dispose();
+                mWiimote = null;
+                butnConnect.Content = mSysTray.mitmConnect.Text = "Connect";
+                chckUseAlternateWriteMethod.IsEnabled = true;
+            }
+        }
+
+        private void butnConnect_Click(object sender, RoutedEventArgs e)
+        {
+            if (mWiimote == null)
+            {
+                Connect();
+            }
+            else
+            {
+                Disconnect();
+            }
+        }
+
+        private void SetState(State aNewState)
+        {
+            CurrentState = aNewState;
+            // A short rumble and the LEDs mark each mode change: the first LED for slides, the
+            // second for zoom. The 50 ms sleep runs on the UI thread.
+            mWiimote.SetRumble(true);
+            System.Threading.Thread.Sleep(50);
+            mWiimote.SetRumble(false);
+            switch (CurrentState)
+            {
+                case State.PPT:
+                    mWiimote.SetLEDs(true, false, false, false);
+                    break;
+                case State.Zoom:
+                    mWiimote.SetLEDs(false, true, false, false);
+                    break;
+            }
+        }
+
+        /// <summary>
+        /// When true, the next Home press sends Esc; when false, it sends Shift+F5. Each press
+        /// flips it.
+        /// </summary>
+        private bool fHandlePPT_DoPlay = true;
+        /// <summary>
+        /// A held button sends its key again on every 25 ms tick.
+        /// </summary>
+        private void HandlePPT(WiimoteLib.WiimoteState aState)
+        {
+            if (aState.ButtonState.A)
+            {
+                PushKeys("{Left}");
+            }
+            if (aState.ButtonState.B)
+            {
+                PushKeys("{Right}");
+            }
+            if (aState.ButtonState.Minus)
+            {
+                PushKeys("B");
+            }
+            if (aState.ButtonState.Home)
+            {
+                if (fHandlePPT_DoPlay)
+                {
+                    PushKeys("{Esc}");
+                }
+                else
+                {
+                    PushKeys("+{F5}");
+                }
+                fHandlePPT_DoPlay = !fHandlePPT_DoPlay;
+            }
+            if (aState.ButtonState.Plus)
+            {
+                // The zoom window is created first, because after SetState(Zoom) the next tick
+                // sends the buttons to ZoomWindow.CurrentWindow.
+                ZoomWindow.Start();
+                SetState(State.Zoom);
+            }
+        }
+    }
+}
