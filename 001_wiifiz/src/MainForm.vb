@@ -127,11 +127,10 @@ Public Class MainForm
             ff = New StreamWriter(SaveDialog.FileName)
 
 
-            ' The source is the child's name plus ".wii", for example "wii 1.wii". Once any file
-            ' has been opened, the opened file is used instead, because nothing shown resets
-            ' AppState.open.
+            ' The source is the active child's own data: the file it was opened from, which is its
+            ' name, or else its name plus ".wii", for example "wii 1.wii".
             Dim sr As String = sw + ".wii"
-            If AppState.open Then sr = AppState.fopen_nev
+            If File.Exists(sw) Then sr = sw
             Dim sx As StreamReader = New StreamReader(sr)
 
             ' The text lines are copied unchanged, and only the .xls name differs.
@@ -164,7 +163,7 @@ Public Class MainForm
 
             ' The source file is chosen as in exp_to_exc.
             Dim sr As String = sw + ".wii"
-            If AppState.open Then sr = AppState.fopen_nev
+            If File.Exists(sw) Then sr = sw
             Dim sx As StreamReader = New StreamReader(sr)
 
             Do Until sx.EndOfStream
@@ -346,6 +345,7 @@ Public Class MainForm
         AppState.megys = "m"
         AccelerometerMenuItem.Checked = False
         IrCameraMenuItem.Checked = True
+        kalib.Show()
     End Sub
 
     Private Sub ContentsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ContentsMenuItem.Click

@@ -13,10 +13,10 @@ Public Class kalib
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
 
-        If MDP.wm.WiimoteState.IRState.IRSensors(0).Found = True Then      'megvan az el?
+        If MainForm.WiiRemote.WiimoteState.IRState.IRSensors(0).Found = True Then      'megvan az el?
 
-            X = MDP.wm.WiimoteState.IRState.IRSensors(0).RawPosition.X
-            Y = MDP.wm.WiimoteState.IRState.IRSensors(0).RawPosition.Y
+            X = MainForm.WiiRemote.WiimoteState.IRState.IRSensors(0).RawPosition.X
+            Y = MainForm.WiiRemote.WiimoteState.IRState.IRSensors(0).RawPosition.Y
 
             Dim xx, yy As Double
             ' Scales the 0..1023 by 0..767 raw range to the 400 px bitmap. Y is flipped below
@@ -24,12 +24,12 @@ Public Class kalib
             xx = (400 * X) / 1023
             yy = (400 * Y) / 767
             If calib = True Then
-            Dim xxx As String = Format(BiasX + MeasureScaleX * MDP.wm.WiimoteState.IRState.IRSensors(0).RawPosition.X, "0.000")
-            Dim yyy As String = Format(BiasY + MeasureScaleY * MDP.wm.WiimoteState.IRState.IRSensors(0).RawPosition.Y, "0.000")
+            Dim xxx As String = Format(BiasX + MeasureScaleX * MainForm.WiiRemote.WiimoteState.IRState.IRSensors(0).RawPosition.X, "0.000")
+            Dim yyy As String = Format(BiasY + MeasureScaleY * MainForm.WiiRemote.WiimoteState.IRState.IRSensors(0).RawPosition.Y, "0.000")
             Me.Text = "X=" & xxx & " Y=" & yyy
             Else
-                Dim xxx As String = Format(BiasX + MeasureScaleX * MDP.wm.WiimoteState.IRState.IRSensors(0).RawPosition.X, "0")
-                Dim yyy As String = Format(BiasY + MeasureScaleY * MDP.wm.WiimoteState.IRState.IRSensors(0).RawPosition.Y, "0")
+                Dim xxx As String = Format(BiasX + MeasureScaleX * MainForm.WiiRemote.WiimoteState.IRState.IRSensors(0).RawPosition.X, "0")
+                Dim yyy As String = Format(BiasY + MeasureScaleY * MainForm.WiiRemote.WiimoteState.IRState.IRSensors(0).RawPosition.Y, "0")
                 Me.Text = "X=" & xxx & " Y=" & yyy
             End If
             gr.Clear(Color.Black)
