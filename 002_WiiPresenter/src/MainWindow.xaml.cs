@@ -37,6 +37,7 @@ namespace WiiPresenter
             this.StateChanged += new EventHandler(Window1_StateChanged);
             this.Closed += new EventHandler(MainWindow_Closed);
             butnConnect.Click += new System.Windows.RoutedEventHandler(butnConnect_Click);
+            mSysTray.mitmConnect.Click += (sender, e) => butnConnect_Click(sender, null);
         }
 
         private void mTimer_Tick(object sender, EventArgs e)
@@ -153,8 +154,8 @@ namespace WiiPresenter
         }
 
         /// <summary>
-        /// When true, the next Home press sends Esc; when false, it sends Shift+F5. Each press
-        /// flips it.
+        /// When true, the next Home press sends Shift+F5 to start the show; when false, it sends
+        /// Esc to stop it. Each press flips it.
         /// </summary>
         private bool fHandlePPT_DoPlay = true;
         /// <summary>
@@ -178,11 +179,11 @@ namespace WiiPresenter
             {
                 if (fHandlePPT_DoPlay)
                 {
-                    PushKeys("{Esc}");
+                    PushKeys("+{F5}");
                 }
                 else
                 {
-                    PushKeys("+{F5}");
+                    PushKeys("{Esc}");
                 }
                 fHandlePPT_DoPlay = !fHandlePPT_DoPlay;
             }
