@@ -24,6 +24,7 @@ Public MustInherit Class Program
         File.WriteAllText(Remote, "")
         Environment.SetEnvironmentVariable("WIIMOTE", Remote)
         wiifiz.AppState.open = False
+        wiifiz.AppState.sensor = "a" : wiifiz.AppState.megys = "m/s2"
         wiifiz.AppState.calib = False
         wiifiz.AppState.MeasureScaleX = 1 : wiifiz.AppState.BiasX = 0
         wiifiz.AppState.MeasureScaleY = 1 : wiifiz.AppState.BiasY = 0
@@ -76,7 +77,9 @@ Public MustInherit Class Program
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        If Main IsNot Nothing AndAlso Not Main.IsDisposed Then Main.Close()
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+            f.Close()
+        Next
         Answerer.Stop()
         Pump(20)
         Directory.SetCurrentDirectory(Path.GetTempPath())
