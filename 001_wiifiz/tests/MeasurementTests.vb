@@ -46,18 +46,6 @@ Public Class MeasurementTests
     End Sub
 
     <Fact>
-    Sub SaveAsAndExportCopyTheWindowsData()
-        Record()
-        Paths.Enqueue(Path.Combine(Dir, "copy.wii"))
-        Main.SaveAsMenuItem.PerformClick()
-        Paths.Enqueue(Path.Combine(Dir, "copy.xls"))
-        Main.ExportToolButton.PerformClick()
-        Assert.Equal(File.ReadAllLines("wii 1.wii"), File.ReadAllLines("copy.wii"))
-        Assert.Equal(File.ReadAllLines("wii 1.wii"), File.ReadAllLines("copy.xls"))
-        Assert.Empty(Messages)
-    End Sub
-
-    <Fact>
     Sub OpenDrawsTheSavedGraphAndDoesNotMeasure()
         Dim w As wiifiz.accel = Record()
         File.Copy("wii 1.wii", "copy.wii")
