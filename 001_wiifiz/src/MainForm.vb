@@ -98,6 +98,7 @@ Public Class MainForm
             AppState.BiasX = Val(sr.ReadLine.Replace(",", "."))
             AppState.MeasureScaleY = Val(sr.ReadLine.Replace(",", "."))
             AppState.BiasY = Val(sr.ReadLine.Replace(",", "."))
+            sr.Close()
             AppState.calib = True
         Else
             ' A missing file gets identity values (scale 1, bias 0). They are only written here,
@@ -114,8 +115,8 @@ Public Class MainForm
     End Sub
     Private Sub exp_to_exc()
 
+        Dim ff As StreamWriter = Nothing
         Try
-            Dim ff As StreamWriter
             ' With no active child this throws, and the Catch reports it as a save failure.
             Dim sw As String = ActiveMdiChild.Name
 
@@ -142,15 +143,16 @@ Public Class MainForm
             sx.Close()
             ff.Close()
         Catch ex As Exception
+            If ff IsNot Nothing Then ff.Close()
             MsgBox(AppState.msg(2), MsgBoxStyle.Critical)
         End Try
 
     End Sub
     Private Sub save_as()
 
+        Dim ff As StreamWriter = Nothing
         Try
 
-            Dim ff As StreamWriter
             Dim sw As String = ActiveMdiChild.Name
 
             SaveDialog.InitialDirectory = Application.StartupPath.ToString
@@ -175,6 +177,7 @@ Public Class MainForm
             sx.Close()
             ff.Close()
         Catch ex As Exception
+            If ff IsNot Nothing Then ff.Close()
             MsgBox(AppState.msg(2), MsgBoxStyle.Critical)
         End Try
     End Sub
@@ -204,10 +207,9 @@ Public Class MainForm
         If ofd.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
             AppState.nyelv = ofd.FileName
             chg_lang()
-            ' Only the bare file name is stored, so at next start the language file is looked for
-            ' in the working directory.
+            ' The full path is stored, so the next start finds the file wherever it lies.
             Dim sw As New StreamWriter("lang.temp")
-            sw.WriteLine(ofd.SafeFileName)
+            sw.WriteLine(ofd.FileName)
             sw.Flush()
             sw.Close()
         End If

@@ -39,6 +39,7 @@ Public Class kalib
             Dim f As New Font("Arial", 22, FontStyle.Bold, GraphicsUnit.World)
             gr.Clear(Color.Black)
             gr.DrawString(msg(3), f, Brushes.Green, 50, 200)
+            f.Dispose()
             PictureBox1.Image = b
 
         End If

@@ -45,13 +45,18 @@ Public Class MainWindowTests
 
     <Fact>
     Sub LanguageSwitchesEveryMenuAndTheNextStart()
+        ' The chosen file lies outside the working directory.
+        Directory.CreateDirectory("other")
+        File.Move("english.lng", Path.Combine("other", "english.lng"))
         Start()
-        Paths.Enqueue(Path.Combine(Dir, "english.lng"))
+        Paths.Enqueue(Path.Combine(Dir, "other", "english.lng"))
         Main.LanguageMenuItem.PerformClick()
         Assert.Equal({"&File", "&View", "&Tools", "&Windows", "&Help"}, {Main.FileMenu.Text, Main.ViewMenu.Text, Main.ToolsMenu.Text, Main.WindowsMenu.Text, Main.HelpMenu.Text})
         Assert.Equal("&About ...", Main.AboutMenuItem.Text)
         Assert.Equal("&Export to Excel", Main.ExportToolButton.Text)
-        Assert.Equal("english.lng", File.ReadAllText("lang.temp").Trim())
+        Main.ExitMenuItem.PerformClick()
+        Start()
+        Assert.Equal("&File", Main.FileMenu.Text)
     End Sub
 
     <Fact>

@@ -101,7 +101,18 @@ namespace WiiPresenter
             mWiimote = new WiimoteLib.Wiimote();
             // The write method is read only here, so the check box stays disabled while connected.
             mWiimote.AltWriteMethod = chckUseAlternateWriteMethod.IsChecked.Value;
-            mWiimote.Connect();
+            try
+            {
+                mWiimote.Connect();
+            }
+            catch (Exception ex)
+            {
+                // With no remote the field is cleared again, so the button still offers Connect.
+                mWiimote.Dispose();
+                mWiimote = null;
+                MessageBox.Show(ex.Message, Title);
+                return;
+            }
             butnConnect.Content = mSysTray.mitmConnect.Text = "Disconnect";
             chckUseAlternateWriteMethod.IsEnabled = false;
             SetState(State.PPT);
@@ -159,7 +170,11 @@ namespace WiiPresenter
         /// </summary>
         private bool fHandlePPT_DoPlay = true;
         /// <summary>
-        /// A held button sends its key again on every 25 ms tick.
+        /// Home as it was at the last tick, so a held Home counts as one press.
+        /// </summary>
+        private bool fHandlePPT_HomeWasDown;
+        /// <summary>
+        /// A held button other than Home sends its key again on every 25 ms tick.
         /// </summary>
         private void HandlePPT(WiimoteLib.WiimoteState aState)
         {
@@ -175,7 +190,7 @@ namespace WiiPresenter
             {
                 PushKeys("B");
             }
-            if (aState.ButtonState.Home)
+            if (aState.ButtonState.Home && !fHandlePPT_HomeWasDown)
             {
                 if (fHandlePPT_DoPlay)
                 {
@@ -187,6 +202,7 @@ namespace WiiPresenter
                 }
                 fHandlePPT_DoPlay = !fHandlePPT_DoPlay;
             }
+            fHandlePPT_HomeWasDown = aState.ButtonState.Home;
             if (aState.ButtonState.Plus)
             {
                 // The zoom window is created first, because after SetState(Zoom) the next tick

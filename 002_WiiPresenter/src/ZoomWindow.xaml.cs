@@ -210,7 +210,11 @@ namespace WiiPresenter
             // The desktop is captured before Show, so a window not yet shown does not appear in
             // its own picture.
             System.Drawing.Bitmap ScreenBitmap = Win32.GetDesktopWindowCaptureAsBitmap();
-            BitmapSource BSource = System.Windows.Interop.Imaging.CreateBitmapSourceFromHBitmap(ScreenBitmap.GetHbitmap(), IntPtr.Zero, System.Windows.Int32Rect.Empty, BitmapSizeOptions.FromEmptyOptions());
+            IntPtr HBitmap = ScreenBitmap.GetHbitmap();
+            BitmapSource BSource = System.Windows.Interop.Imaging.CreateBitmapSourceFromHBitmap(HBitmap, IntPtr.Zero, System.Windows.Int32Rect.Empty, BitmapSizeOptions.FromEmptyOptions());
+            // The BitmapSource holds its own copy, so the GDI handle and the bitmap are freed.
+            Win32.DeleteObject(HBitmap);
+            ScreenBitmap.Dispose();
             imagZoom.Source = BSource;
             // A new transform resets the view to scale 1 around 0,0. It is set on the ink canvas,
             // so the image and the strokes scale together.
