@@ -240,36 +240,36 @@ Public Class MainForm
     End Sub
 
 
-    Private Sub ExitToolsStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitMenuItem.Click
+    Private Sub ExitMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitMenuItem.Click
         Me.Close()
 
     End Sub
 
-    Private Sub ToolBarToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolbarMenuItem.Click
+    Private Sub ToolbarMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolbarMenuItem.Click
         Me.ToolStrip.Visible = ToolbarMenuItem.Checked
     End Sub
 
-    Private Sub StatusBarToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StatusBarMenuItem.Click
+    Private Sub StatusBarMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StatusBarMenuItem.Click
         Me.StatusStrip.Visible = StatusBarMenuItem.Checked
     End Sub
 
-    Private Sub CascadeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CascadeMenuItem.Click
+    Private Sub CascadeMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CascadeMenuItem.Click
         Me.LayoutMdi(MdiLayout.Cascade)
     End Sub
 
-    Private Sub TileVerticalToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TileVerticalMenuItem.Click
+    Private Sub TileVerticalMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TileVerticalMenuItem.Click
         Me.LayoutMdi(MdiLayout.TileVertical)
     End Sub
 
-    Private Sub TileHorizontalToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TileHorizontalMenuItem.Click
+    Private Sub TileHorizontalMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TileHorizontalMenuItem.Click
         Me.LayoutMdi(MdiLayout.TileHorizontal)
     End Sub
 
-    Private Sub ArrangeIconsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ArrangeIconsMenuItem.Click
+    Private Sub ArrangeIconsMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ArrangeIconsMenuItem.Click
         Me.LayoutMdi(MdiLayout.ArrangeIcons)
     End Sub
 
-    Private Sub CloseAllToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CloseAllMenuItem.Click
+    Private Sub CloseAllMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CloseAllMenuItem.Click
         ' Close all child forms of the parent.
         Dim ChildForm As Form
         For Each ChildForm In Me.MdiChildren
@@ -280,12 +280,12 @@ Public Class MainForm
     Private Sub HelpToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
     End Sub
 
-    Private Sub MDP_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub MainForm_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         ' This releases the remote when the window closes.
         WiiRemote.Disconnect()
     End Sub
 
-    Private Sub MDIParent1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub MainForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' lang.temp must exist, or Load throws before anything else runs.
         Dim sr As New StreamReader("lang.temp")
@@ -299,7 +299,7 @@ Public Class MainForm
         WiiRemote.SetLEDs(False, True, True, False)
     End Sub
 
-    Private Sub SaveToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExportMenuItem.Click
+    Private Sub ExportMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExportMenuItem.Click
         exp_to_exc()
     End Sub
 
@@ -308,7 +308,7 @@ Public Class MainForm
 
     End Sub
 
-    Private Sub SaveToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExportToolButton.Click
+    Private Sub ExportToolButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExportToolButton.Click
         exp_to_exc()
     End Sub
 
@@ -316,7 +316,7 @@ Public Class MainForm
 
     End Sub
 
-    Private Sub AboutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AboutMenuItem.Click
+    Private Sub AboutMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AboutMenuItem.Click
         Dim ab As New AboutBox1
         ab.Show()
     End Sub
@@ -325,15 +325,15 @@ Public Class MainForm
 
     End Sub
 
-    Private Sub MentésMáskéntToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveAsMenuItem.Click
+    Private Sub SaveAsMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveAsMenuItem.Click
         save_as()
     End Sub
 
-    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveAsToolButton.Click
+    Private Sub SaveAsToolButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveAsToolButton.Click
         save_as()
     End Sub
 
-    Private Sub GyorsulásToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AccelerometerMenuItem.Click
+    Private Sub AccelerometerMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AccelerometerMenuItem.Click
         AppState.sensor = "a"
         AppState.megys = "m/s2"
         ' The sensor items are made mutually exclusive by hand, because CheckOnClick is not set on
@@ -342,7 +342,7 @@ Public Class MainForm
         AccelerometerMenuItem.Checked = True
     End Sub
 
-    Private Sub IRKameraToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles IrCameraMenuItem.Click
+    Private Sub IrCameraMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles IrCameraMenuItem.Click
         AppState.sensor = "i"
         AppState.megys = "m"
         AccelerometerMenuItem.Checked = False
@@ -350,7 +350,7 @@ Public Class MainForm
         kalib.Show()
     End Sub
 
-    Private Sub ContentsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ContentsMenuItem.Click
+    Private Sub ContentsMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ContentsMenuItem.Click
         Help.ShowHelp(Me, HelpProvider.HelpNamespace)
     End Sub
 
