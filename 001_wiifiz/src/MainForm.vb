@@ -115,76 +115,76 @@ Public Class MainForm
     End Sub
     Private Sub exp_to_exc()
 
-        Dim ff As StreamWriter = Nothing
+        Dim sw As StreamWriter = Nothing
         Try
             ' With no active child this throws, and the Catch reports it as a save failure.
-            Dim sw As String = ActiveMdiChild.Name
+            Dim childName As String = ActiveMdiChild.Name
 
-            SaveDialog.InitialDirectory = Application.StartupPath.ToString
+            SaveDialog.InitialDirectory = Application.StartupPath
             SaveDialog.Filter = "excel_files (*.xls)|*.xls|All Files (*.*)|*.*"
             SaveDialog.FileName = "x1.xls"
             If SaveDialog.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
 
-            ff = New StreamWriter(SaveDialog.FileName)
+            sw = New StreamWriter(SaveDialog.FileName)
 
 
             ' The source is the active child's own data: the file it was opened from, which is its
             ' name, or else its name plus ".wii", for example "wii 1.wii".
-            Dim sr As String = sw + ".wii"
-            If File.Exists(sw) Then sr = sw
-            Dim sx As StreamReader = New StreamReader(sr)
+            Dim sourcePath As String = childName + ".wii"
+            If File.Exists(childName) Then sourcePath = childName
+            Dim sr As StreamReader = New StreamReader(sourcePath)
 
             ' The text lines are copied unchanged, and only the .xls name differs.
-            Do Until sx.EndOfStream
+            Do Until sr.EndOfStream
 
-                ff.WriteLine(sx.ReadLine)
+                sw.WriteLine(sr.ReadLine)
 
             Loop
-            sx.Close()
-            ff.Close()
+            sr.Close()
+            sw.Close()
         Catch ex As Exception
-            If ff IsNot Nothing Then ff.Close()
+            If sw IsNot Nothing Then sw.Close()
             MsgBox(AppState.msg(2), MsgBoxStyle.Critical)
         End Try
 
     End Sub
     Private Sub save_as()
 
-        Dim ff As StreamWriter = Nothing
+        Dim sw As StreamWriter = Nothing
         Try
 
-            Dim sw As String = ActiveMdiChild.Name
+            Dim childName As String = ActiveMdiChild.Name
 
-            SaveDialog.InitialDirectory = Application.StartupPath.ToString
+            SaveDialog.InitialDirectory = Application.StartupPath
             SaveDialog.Filter = "wiifiles (*.wii)|*.wii|All Files (*.*)|*.*"
             ' The dialog suggests the child's name as the file name.
-            SaveDialog.FileName = sw + ".wii"
+            SaveDialog.FileName = childName + ".wii"
             If SaveDialog.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
 
-            ff = New StreamWriter(SaveDialog.FileName)
+            sw = New StreamWriter(SaveDialog.FileName)
 
             ' The source file is chosen as in exp_to_exc.
-            Dim sr As String = sw + ".wii"
-            If File.Exists(sw) Then sr = sw
-            Dim sx As StreamReader = New StreamReader(sr)
+            Dim sourcePath As String = childName + ".wii"
+            If File.Exists(childName) Then sourcePath = childName
+            Dim sr As StreamReader = New StreamReader(sourcePath)
 
-            Do Until sx.EndOfStream
+            Do Until sr.EndOfStream
 
-                ff.WriteLine(sx.ReadLine)
+                sw.WriteLine(sr.ReadLine)
 
             Loop
 
-            sx.Close()
-            ff.Close()
+            sr.Close()
+            sw.Close()
         Catch ex As Exception
-            If ff IsNot Nothing Then ff.Close()
+            If sw IsNot Nothing Then sw.Close()
             MsgBox(AppState.msg(2), MsgBoxStyle.Critical)
         End Try
     End Sub
 
     Private Sub f_open()
         Dim ofd As New OpenFileDialog
-        ofd.InitialDirectory = Application.StartupPath.ToString
+        ofd.InitialDirectory = Application.StartupPath
         ofd.Filter = "wiifiles (*.wii)|*.wii|All Files (*.*)|*.*"
         If ofd.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
             AppState.fopen_nev = ofd.FileName
@@ -202,7 +202,7 @@ Public Class MainForm
 
     Private Sub f_nyelv()
         Dim ofd As New OpenFileDialog
-        ofd.InitialDirectory = Application.StartupPath.ToString
+        ofd.InitialDirectory = Application.StartupPath
         ofd.Filter = "lang (*.lng)|*.lng|All Files (*.*)|*.*"
         If ofd.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
             AppState.nyelv = ofd.FileName

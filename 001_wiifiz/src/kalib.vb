@@ -4,7 +4,7 @@ Imports System.IO
 Public Class kalib
     Dim b As New Bitmap(400, 400)
     Dim gr As Graphics
-    Dim X, Y, z As Integer
+    Dim X, Y As Integer
 
     Private Sub kalib_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Text = lng_tomb(29)
@@ -18,22 +18,22 @@ Public Class kalib
             X = MainForm.WiiRemote.WiimoteState.IRState.IRSensors(0).RawPosition.X
             Y = MainForm.WiiRemote.WiimoteState.IRState.IRSensors(0).RawPosition.Y
 
-            Dim xx, yy As Double
+            Dim pixelX, pixelY As Double
             ' Scales the 0..1023 by 0..767 raw range to the 400 px bitmap. Y is flipped below
             ' because bitmap rows grow downward.
-            xx = (400 * X) / 1023
-            yy = (400 * Y) / 767
+            pixelX = (400 * X) / 1023
+            pixelY = (400 * Y) / 767
             If calib = True Then
-            Dim xxx As String = Format(BiasX + MeasureScaleX * MainForm.WiiRemote.WiimoteState.IRState.IRSensors(0).RawPosition.X, "0.000")
-            Dim yyy As String = Format(BiasY + MeasureScaleY * MainForm.WiiRemote.WiimoteState.IRState.IRSensors(0).RawPosition.Y, "0.000")
-            Me.Text = "X=" & xxx & " Y=" & yyy
+                Dim scaledX As String = Format(BiasX + MeasureScaleX * MainForm.WiiRemote.WiimoteState.IRState.IRSensors(0).RawPosition.X, "0.000")
+                Dim scaledY As String = Format(BiasY + MeasureScaleY * MainForm.WiiRemote.WiimoteState.IRState.IRSensors(0).RawPosition.Y, "0.000")
+                Me.Text = "X=" & scaledX & " Y=" & scaledY
             Else
-                Dim xxx As String = Format(BiasX + MeasureScaleX * MainForm.WiiRemote.WiimoteState.IRState.IRSensors(0).RawPosition.X, "0")
-                Dim yyy As String = Format(BiasY + MeasureScaleY * MainForm.WiiRemote.WiimoteState.IRState.IRSensors(0).RawPosition.Y, "0")
-                Me.Text = "X=" & xxx & " Y=" & yyy
+                Dim scaledX As String = Format(BiasX + MeasureScaleX * MainForm.WiiRemote.WiimoteState.IRState.IRSensors(0).RawPosition.X, "0")
+                Dim scaledY As String = Format(BiasY + MeasureScaleY * MainForm.WiiRemote.WiimoteState.IRState.IRSensors(0).RawPosition.Y, "0")
+                Me.Text = "X=" & scaledX & " Y=" & scaledY
             End If
             gr.Clear(Color.Black)
-            gr.FillEllipse(Brushes.OrangeRed, CInt(xx), 400 - CInt(yy), 10, 10)
+            gr.FillEllipse(Brushes.OrangeRed, CInt(pixelX), 400 - CInt(pixelY), 10, 10)
             PictureBox1.Image = b
         Else 'az él nem található
             Dim f As New Font("Arial", 22, FontStyle.Bold, GraphicsUnit.World)
