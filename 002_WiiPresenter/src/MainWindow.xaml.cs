@@ -8,8 +8,6 @@ namespace WiiPresenter
     /// </summary>
     public partial class MainWindow : Window
     {
-        private delegate void AnonDelegate();
-
         private WiimoteLib.Wiimote mWiimote;
         private SysTray mSysTray = new SysTray();
         private System.Windows.Threading.DispatcherTimer mTimer = new System.Windows.Threading.DispatcherTimer();
@@ -34,7 +32,7 @@ namespace WiiPresenter
             mTimer.Tick += new EventHandler(mTimer_Tick);
             // Buttons are polled every 25 ms rather than handled when they change.
             mTimer.Interval = new TimeSpan(0, 0, 0, 0, 25);
-            this.StateChanged += new EventHandler(Window1_StateChanged);
+            this.StateChanged += new EventHandler(MainWindow_StateChanged);
             this.Closed += new EventHandler(MainWindow_Closed);
             butnConnect.Click += new System.Windows.RoutedEventHandler(butnConnect_Click);
             mSysTray.mitmConnect.Click += (sender, e) => butnConnect_Click(sender, null);
@@ -80,7 +78,7 @@ namespace WiiPresenter
         {
             System.Windows.Forms.SendKeys.SendWait(aKeys);
         }
-        private void Window1_StateChanged(object sender, EventArgs e)
+        private void MainWindow_StateChanged(object sender, EventArgs e)
         {
             // Minimizing hides the window. The tray icon's double-click brings it back through
             // Restore.

@@ -20,7 +20,7 @@ namespace WiiPresenter
         /// the contents of this method with the code editor.
         /// </summary>
         private System.Windows.Forms.ToolStripMenuItem mitmAbout;
-        private System.Windows.Forms.ToolStripSeparator toolStripMenuItem1;
+        private System.Windows.Forms.ToolStripSeparator toolStripSeparator2;
         private System.Windows.Forms.ToolStripMenuItem mitmExit;
         private System.Windows.Forms.NotifyIcon notifyIcon1;
         public System.Windows.Forms.ToolStripMenuItem mitmConnect;
@@ -34,7 +34,7 @@ namespace WiiPresenter
             this.contextMenuStrip1 = new System.Windows.Forms.ContextMenuStrip(this.components);
             this.mitmAbout = new System.Windows.Forms.ToolStripMenuItem();
             this.mitmConnect = new System.Windows.Forms.ToolStripMenuItem();
-            this.toolStripMenuItem1 = new System.Windows.Forms.ToolStripSeparator();
+            this.toolStripSeparator2 = new System.Windows.Forms.ToolStripSeparator();
             this.mitmExit = new System.Windows.Forms.ToolStripMenuItem();
             this.notifyIcon1 = new System.Windows.Forms.NotifyIcon(this.components);
             this.toolStripSeparator1 = new System.Windows.Forms.ToolStripSeparator();
@@ -44,7 +44,7 @@ namespace WiiPresenter
             // 
             // contextMenuStrip1
             // 
-            this.contextMenuStrip1.Items.AddRange(new System.Windows.Forms.ToolStripItem[] { this.mitmAbout, this.mitmConnect, this.toolStripSeparator1, this.mitmZoom, this.toolStripMenuItem1, this.mitmExit });
+            this.contextMenuStrip1.Items.AddRange(new System.Windows.Forms.ToolStripItem[] { this.mitmAbout, this.mitmConnect, this.toolStripSeparator1, this.mitmZoom, this.toolStripSeparator2, this.mitmExit });
             this.contextMenuStrip1.Name = "contextMenuStrip1";
             this.contextMenuStrip1.Size = new System.Drawing.Size(153, 126);
             // 
@@ -61,10 +61,10 @@ namespace WiiPresenter
             this.mitmConnect.Size = new System.Drawing.Size(152, 22);
             this.mitmConnect.Text = "&Connect";
             // 
-            // toolStripMenuItem1
+            // toolStripSeparator2
             // 
-            this.toolStripMenuItem1.Name = "toolStripMenuItem1";
-            this.toolStripMenuItem1.Size = new System.Drawing.Size(149, 6);
+            this.toolStripSeparator2.Name = "toolStripSeparator2";
+            this.toolStripSeparator2.Size = new System.Drawing.Size(149, 6);
             // 
             // mitmExit
             // 

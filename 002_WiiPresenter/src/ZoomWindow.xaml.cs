@@ -97,12 +97,12 @@ namespace WiiPresenter
 
         private void ZoomIn()
         {
-            Scale(1.1D);
+            Scale(1 + ScaleFactorDelta);
         }
 
         private void ZoomOut()
         {
-            Scale(0.9D);
+            Scale(1 - ScaleFactorDelta);
         }
 
         private void ZoomReset()
